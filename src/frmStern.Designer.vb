@@ -627,7 +627,7 @@
 		'hsbAnzahl
 		'
 		Me.hsbAnzahl.Cursor = System.Windows.Forms.Cursors.Default
-		Me.hsbAnzahl.LargeChange = 4
+		Me.hsbAnzahl.LargeChange = 1
 		Me.hsbAnzahl.Location = New System.Drawing.Point(8, 32)
 		Me.hsbAnzahl.Maximum = 48
 		Me.hsbAnzahl.Minimum = 2

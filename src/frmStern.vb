@@ -1847,24 +1847,24 @@ Friend Class frmStern
 			Case 0.1!
 				MassSchrittFaktor = 10
 				hsbAussen.Maximum = 300
-				hsbAussen.LargeChange = 10
+				hsbAussen.LargeChange = 1
 				hsbAussen.SmallChange = 1
 				hsbInnen.Maximum = 300
-				hsbInnen.LargeChange = 10
+				hsbInnen.LargeChange = 1
 				hsbInnen.SmallChange = 1
 				hsbRahmen.Maximum = 300
-				hsbRahmen.LargeChange = 10
+				hsbRahmen.LargeChange = 1
 				hsbRahmen.SmallChange = 1
 			Case 0.5!
 				MassSchrittFaktor = 2
 				hsbAussen.Maximum = 60
-				hsbAussen.LargeChange = 2
+				hsbAussen.LargeChange = 1
 				hsbAussen.SmallChange = 1
 				hsbInnen.Maximum = 60
-				hsbInnen.LargeChange = 2
+				hsbInnen.LargeChange = 1
 				hsbInnen.SmallChange = 1
 				hsbRahmen.Maximum = 60
-				hsbRahmen.LargeChange = 2
+				hsbRahmen.LargeChange = 1
 				hsbRahmen.SmallChange = 1
 		End Select
 		hsbAussen.Value = CInt(MassSchrittFaktor * ad)
