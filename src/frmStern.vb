@@ -1642,7 +1642,11 @@ Friend Class frmStern
 	
 	Private Sub cmdDruckenVorschau_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDruckenVorschau.Click
 		Blatt = 1
+		' Mono's preview leaves its own print controller on the document; without this a later
+		' "Drucken" would print nothing.
+		Dim Steuerung As System.Drawing.Printing.PrintController = PrintDocument1.PrintController
 		PrintPreviewDialog1.ShowDialog()
+		PrintDocument1.PrintController = Steuerung
 	End Sub
 	
 	Private Sub cmdDrucken_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDrucken.Click
