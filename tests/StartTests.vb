@@ -1,19 +1,17 @@
 Public Class StartTests
+	Inherits SternTest
 
 	<Fact>
 	Sub StartZeichnetDenVorgabeStern()
-		Dim f As frmStern = Starten()
-		Dim rs As Single() = Feld(f, "rs"), xs As Single() = Feld(f, "xs"), ys As Single() = Feld(f, "ys")
-		Assert.True(Feld(f, "AufstartFertig"))
 		Assert.Equal(16S, Feld(f, "pMax"))
-		Assert.Equal(9.5!, rs(1))
-		Assert.Equal(4.0!, rs(2))
-		' Tip 1 points up from the centre; the outline closes on it.
-		Assert.Equal(0, xs(1), 3)
-		Assert.Equal(9.5, ys(1), 3)
-		Assert.Equal(xs(1), xs(17), 3)
-		Assert.Equal(6.0, Math.Sqrt((xs(2) - xs(1)) ^ 2 + (ys(2) - ys(1)) ^ 2), 2)
-		f.Close()
+		Assert.Equal(9.5!, R(1))
+		Assert.Equal(4.0!, R(2))
+		' Tip 1 lies on the vertical axis; the outline closes on it.
+		Assert.Equal(0, X(1), 3)
+		Assert.Equal(9.5, Y(1), 3)
+		Assert.Equal(X(1), X(17), 3)
+		Assert.Equal(6.0, Math.Sqrt((X(2) - X(1)) ^ 2 + (Y(2) - Y(1)) ^ 2), 2)
+		Assert.Equal(" Kp1= 0  Kp2= 0  Kp3= 0", f.lblKurvenWerte.Text)
 	End Sub
 
 End Class
