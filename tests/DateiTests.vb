@@ -163,8 +163,14 @@ Public Class DateiTests
 		f.cmdDrucken.PerformClick()
 		Dim Pdf As String = ""
 		Warten(Function()
-			       Dim Neu = If(IO.Directory.Exists(Ordner), New IO.DirectoryInfo(Ordner).GetFiles("*.pdf").Where(Function(d) d.LastWriteTime >= Beginn), {})
-			       Pdf = If(Neu.Any(), IO.File.ReadAllText(Neu.First().FullName, Text.Encoding.GetEncoding(28591)), "")
+			       Dim Neu As IO.FileInfo = If(IO.Directory.Exists(Ordner), New IO.DirectoryInfo(Ordner).GetFiles("*.pdf").FirstOrDefault(Function(d) d.LastWriteTime >= Beginn), Nothing)
+			       If Neu Is Nothing Then Return False
+			       Try
+				       Pdf = IO.File.ReadAllText(Neu.FullName, Text.Encoding.GetEncoding(28591))
+			       Catch Unfertig As IO.IOException
+				       ' cups-pdf is still writing it.
+				       Return False
+			       End Try
 			       Return Pdf.TrimEnd().EndsWith("%%EOF")
 		       End Function)
 		Assert.Matches("/Count 2\b", Pdf)
