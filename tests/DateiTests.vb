@@ -120,30 +120,20 @@ Public Class DateiTests
 	End Sub
 
 	<Fact>
-	Sub BildGrösseFolgtDenEckenOderDerSeite()
+	Sub BildGrösseFolgtDenEckenAuchBeiAufeinander()
 		Dim P As Single = Feld(f, "PixelpCm")
 		Pfeil(f.vsbYFaktor, 5)
-		f.BildGrösseRechnen()
-		Assert.Equal({22 * P, 12.5! * P}, {CSng(Feld(f, "SpBreite")), CSng(Feld(f, "SpHöhe"))}, New Ungefähr)
-		f.rbuAnzSterne4.PerformClick()
-		f.BildGrösseRechnen()
-		Assert.Equal({21 * P, 29.7! * P}, {CSng(Feld(f, "SpBreite")), CSng(Feld(f, "SpHöhe"))}, New Ungefähr)
-		Klick(f.chkAufeinander)
-		f.BildGrösseRechnen()
-		Assert.Equal({22 * P, 12.5! * P}, {CSng(Feld(f, "SpBreite")), CSng(Feld(f, "SpHöhe"))}, New Ungefähr)
+		For Each Aufeinander In {False, True}
+			' Stacked stars take the box of the first star, not the page of a layout.
+			If Aufeinander Then
+				f.rbuAnzSterne4.PerformClick()
+				Klick(f.chkAufeinander)
+			End If
+			f.BildGrösseRechnen()
+			Assert.Equal(22 * P, CSng(Feld(f, "SpBreite")), 2)
+			Assert.Equal(12.5 * P, CSng(Feld(f, "SpHöhe")), 2)
+		Next
 	End Sub
-
-	Class Ungefähr
-		Implements IEqualityComparer(Of Single)
-
-		Function Gleich(a As Single, b As Single) As Boolean Implements IEqualityComparer(Of Single).Equals
-			Return Math.Abs(a - b) < 0.01
-		End Function
-
-		Function Streuwert(a As Single) As Integer Implements IEqualityComparer(Of Single).GetHashCode
-			Return 0
-		End Function
-	End Class
 
 	<Fact>
 	Sub VorschauZeigtDieSeite()

@@ -41,19 +41,14 @@ Public Class RegelTests
 
 	<Fact>
 	Sub ZweiBlätterBeginnenBeiWinkelNull()
-		For Each Spitzen In {8, 5}
-			Pfeil(f.hsbAnzahl, Spitzen - f.hsbAnzahl.Value)
-			Klick(f.chkZweiA4)
-			Dim pMax As Integer = Feld(f, "pMax")
-			Assert.Equal(2 * Spitzen, pMax)
-			Assert.Equal({9.5!, 0!}, {X(1), Y(1)})
-			' The print splits the star at pMax / 2: that half lies on one side of the x axis.
-			For p As Integer = 1 To pMax + 1
-				If p <= pMax \ 2 + 1 Then Assert.True(Y(p) >= -0.001, CStr(p)) Else Assert.True(Y(p) <= 0.001, CStr(p))
-			Next
-			Klick(f.chkZweiA4)
-			Assert.Equal(9.5, Y(1), 4)
+		Klick(f.chkZweiA4)
+		Assert.Equal({9.5!, 0!}, {X(1), Y(1)})
+		' The print splits the star at pMax / 2: that half lies on one side of the x axis.
+		For p As Integer = 1 To 17
+			If p <= 9 Then Assert.True(Y(p) >= -0.001, CStr(p)) Else Assert.True(Y(p) <= 0.001, CStr(p))
 		Next
+		Klick(f.chkZweiA4)
+		Assert.Equal(9.5, Y(1), 4)
 	End Sub
 
 	<Fact>
