@@ -4,10 +4,6 @@
 Public Class DateiTests
 	Inherits SternTest
 
-	Shared Function NeueDatei(Endung As String) As String
-		Return IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & Endung)
-	End Function
-
 	Sub Speichern(Name As String)
 		MitDialog(AddressOf f.cmdDatenSpeichern.PerformClick, Datei(f.CommonDialogDateiSave, Name))
 	End Sub

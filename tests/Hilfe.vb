@@ -127,9 +127,13 @@ Public MustInherit Class SternTest
 		Return Seiten
 	End Function
 
+	Shared Function NeueDatei(Endung As String) As String
+		Return IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & Endung)
+	End Function
+
 	''' <summary>The picture that "Bild (bmp) speichern" writes.</summary>
 	Function Bild() As Bitmap
-		Dim Name As String = IO.Path.GetTempFileName() & ".bmp"
+		Dim Name As String = NeueDatei(".bmp")
 		MitDialog(AddressOf f.cmdBildSpeichern.PerformClick, Datei(f.CommonDialogDateiSave, Name))
 		Using b As New Bitmap(Name)
 			Return New Bitmap(b)
@@ -142,7 +146,10 @@ Public MustInherit Class SternTest
 	End Function
 
 	Shared Function DunkelIn(Seite As Bitmap, x1 As Single, y1 As Single, x2 As Single, y2 As Single) As Boolean
-		Dim s As Single = Graphics.FromImage(Seite).DpiX / 25.4!
+		Dim s As Single
+		Using g As Graphics = Graphics.FromImage(Seite)
+			s = g.DpiX / 25.4!
+		End Using
 		For px As Integer = CInt(x1 * s) To CInt(x2 * s)
 			For py As Integer = CInt(y1 * s) To CInt(y2 * s)
 				If Seite.GetPixel(px, py).GetBrightness() < 0.5 Then Return True
