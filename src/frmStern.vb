@@ -1750,8 +1750,9 @@ Friend Class frmStern
 					
 					' Distance from the star centre in pixels, with the height factor removed;
 					' dividing by bk gives cm. rs is shared, so the corner moves on every star.
+					' A flat star (height 0) gives no distance, so its radii stay unchanged.
 					rD = Math.Sqrt((x - xm) ^ 2 + ((y - ym) / YFaktor) ^ 2)
-					If pGef > 0 Then rs(pGef) = rD / bk
+					If pGef > 0 And YFaktor <> 0 Then rs(pGef) = rD / bk
 					cmdRückstellen.Enabled = True
 					Rückstellen = 1
 					

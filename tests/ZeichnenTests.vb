@@ -56,6 +56,9 @@ Public Class ZeichnenTests
 		f.cmdRückstellen.PerformClick()
 		Assert.Equal({9.5!, 4.0!}, {R(1), R(2)})
 		Assert.False(f.cmdRückstellen.Enabled)
+		Pfeil(f.vsbYFaktor, 10)
+		EckeZiehen(1, 1, 0, 6)
+		Assert.Equal(9.5!, R(1))
 	End Sub
 
 	<Fact>
