@@ -1058,104 +1058,111 @@ Friend Class frmStern
 		
 		f = CShort(FreeFile)
 		FileOpen(f, PfadUndDateiName, OpenMode.Input)
+		Try
 		
-		Input(f, tmp)
+			Input(f, tmp)
 		
-		If Titel <> tmp Then
+			If Titel <> tmp Then
+				Antwort = MsgBox(" Das ist keine Stern-Datei (*.stn) !! ", MsgBoxStyle.OkOnly & 48, "Falsche Datei !!")
+				FileClose(f)
+				Exit Sub
+			End If
+		
+			Input(f, ZweiA4Blätter)
+		
+		
+			' Setting the check box runs chkZweiA4_CheckStateChanged, and when checked that handler
+			' resets all radii through WerteInit. This is why the radii are read only later.
+			If ZweiA4Blätter = 0 Then
+				chkZweiA4.CheckState = System.Windows.Forms.CheckState.Unchecked
+				BildFaktor = BildFaktorA4
+			Else
+				chkZweiA4.CheckState = System.Windows.Forms.CheckState.Checked
+				BildFaktor = CSng(BildFaktorA4 / Math.Sqrt(2))
+			End If
+			bk = PixelpCm * BildFaktor
+		
+			Input(f, adNeu)
+			Input(f, idNeu)
+		
+			Input(f, sp)
+			' Value must stay within the bar's range of 2 to 48, otherwise the assignment throws.
+			hsbAnzahl.Value = sp
+			lblAnzahl.Text = CStr(sp)
+		
+		
+			Input(f, YFaktor)
+			vsbYFaktor.Value = CInt(vsbYFaktor.Maximum - YFaktor * 10)
+			lblYFaktor.Text = CStr(YFaktor * 100)
+		
+			If YFaktor = 1 Then
+				cmdSetFaktor.Enabled = False
+			Else
+				cmdSetFaktor.Enabled = True
+			End If
+		
+			Input(f, AbwKf(1))
+			Input(f, AbwKf(2))
+			Input(f, AbwKf(3))
+		
+			If AbwKf(1) = 0 And AbwKf(2) = 0 And AbwKf(3) = 0 Then
+				KurveEin = False
+			Else
+				KurveEin = True
+			End If
+		
+			Input(f, xKf1)
+			Input(f, yKf1)
+			Input(f, xKf2)
+			Input(f, yKf2)
+			Input(f, xKf3)
+			Input(f, yKf3)
+		
+			Input(f, SternForm)
+		
+			If SternForm = 0 Then optSternFormNormal.Checked = True
+			If SternForm = 1 Then optSternformDreiD.Checked = True
+		
+			Input(f, StrichDicke)
+		
+			If StrichDicke = 0 Then optStrichdickeDünn.Checked = True
+			If StrichDicke = 1 Then optStrichdickeDick.Checked = True
+		
+			Input(f, Rückstellen)
+			If Rückstellen = 0 Then cmdRückstellen.Enabled = False
+			If Rückstellen = 1 Then cmdRückstellen.Enabled = True
+		
+			Input(f, RahmenDurchmesser)
+			Input(f, RahmenKreis)
+			Input(f, RahmenQuadrat)
+		
+			Input(f, MassSchritte)
+		
+		
+			Input(f, AnzahlSterne)
+			' With a count of 0 no layout case matches and nothing would be drawn.
+			If AnzahlSterne = 0 Then AnzahlSterne = 1
+		
+			Input(f, Aufeinander)
+		
+			' --- leerer Platz ist gedacht für Blattabstand * 2 )
+			' -  später wird aber immer mit 0 gerechnet
+			Input(f, j)
+		
+			i = 1
+			' Reads the saved radii until end of file; afterwards i is one past the last one read.
+			Do
+				Input(f, rs(i))
+				i = i + 1
+			Loop Until EOF(f)
+		Catch
+			' A file that ends early or holds a value outside a bar's range is no star file either;
+			' what was read until then stays.
 			Antwort = MsgBox(" Das ist keine Stern-Datei (*.stn) !! ", MsgBoxStyle.OkOnly & 48, "Falsche Datei !!")
-			FileClose(f)
 			Exit Sub
-		End If
-		
-		Input(f, ZweiA4Blätter)
-		
-		
-		' Setting the check box runs chkZweiA4_CheckStateChanged, and when checked that handler
-		' resets all radii through WerteInit. This is why the radii are read only later.
-		If ZweiA4Blätter = 0 Then
-			chkZweiA4.CheckState = System.Windows.Forms.CheckState.Unchecked
-			BildFaktor = BildFaktorA4
-		Else
-			chkZweiA4.CheckState = System.Windows.Forms.CheckState.Checked
-			BildFaktor = CSng(BildFaktorA4 / Math.Sqrt(2))
-		End If
-		bk = PixelpCm * BildFaktor
-		
-		Input(f, adNeu)
-		Input(f, idNeu)
-		
-		Input(f, sp)
-		' Value must stay within the bar's range of 2 to 48, otherwise the assignment throws.
-		hsbAnzahl.Value = sp
-		lblAnzahl.Text = CStr(sp)
-		
-		
-		Input(f, YFaktor)
-		vsbYFaktor.Value = CInt(vsbYFaktor.Maximum - YFaktor * 10)
-		lblYFaktor.Text = CStr(YFaktor * 100)
-		
-		If YFaktor = 1 Then
-			cmdSetFaktor.Enabled = False
-		Else
-			cmdSetFaktor.Enabled = True
-		End If
-		
-		Input(f, AbwKf(1))
-		Input(f, AbwKf(2))
-		Input(f, AbwKf(3))
-		
-		If AbwKf(1) = 0 And AbwKf(2) = 0 And AbwKf(3) = 0 Then
-			KurveEin = False
-		Else
-			KurveEin = True
-		End If
-		
-		Input(f, xKf1)
-		Input(f, yKf1)
-		Input(f, xKf2)
-		Input(f, yKf2)
-		Input(f, xKf3)
-		Input(f, yKf3)
-		
-		Input(f, SternForm)
-		
-		If SternForm = 0 Then optSternFormNormal.Checked = True
-		If SternForm = 1 Then optSternformDreiD.Checked = True
-		
-		Input(f, StrichDicke)
-		
-		If StrichDicke = 0 Then optStrichdickeDünn.Checked = True
-		If StrichDicke = 1 Then optStrichdickeDick.Checked = True
-		
-		Input(f, Rückstellen)
-		If Rückstellen = 0 Then cmdRückstellen.Enabled = False
-		If Rückstellen = 1 Then cmdRückstellen.Enabled = True
-		
-		Input(f, RahmenDurchmesser)
-		Input(f, RahmenKreis)
-		Input(f, RahmenQuadrat)
-		
-		Input(f, MassSchritte)
-		
-		
-		Input(f, AnzahlSterne)
-		' With a count of 0 no layout case matches and nothing would be drawn.
-		If AnzahlSterne = 0 Then AnzahlSterne = 1
-		
-		Input(f, Aufeinander)
-		
-		' --- leerer Platz ist gedacht für Blattabstand * 2 )
-		' -  später wird aber immer mit 0 gerechnet
-		Input(f, j)
-		
-		i = 1
-		' Reads the saved radii until end of file; afterwards i is one past the last one read.
-		Do
-			Input(f, rs(i))
-			i = i + 1
-		Loop Until EOF(f)
-		
-		FileClose(f)
+		Finally
+			FileClose(f)
+		End Try
 		
 		' --- Prüfung ob innen > aussen
 		Dim VertauschenAusInenBoolean As Boolean

@@ -73,15 +73,22 @@ Public Class DateiTests
 		Pfeil(f.hsbAnzahl, 2)
 		Dim Vorher As String = Zustand()
 		Dim Name As String = NeueDatei(".txt")
-		IO.File.WriteAllLines(Name, {"Einkaufsliste", "2"})
-		Dim Meldung As String = Nothing
-		MitDialog(AddressOf f.cmdDatenLesen.PerformClick, Datei(f.CommonDialogDateiOpen, Name),
-		          Sub(d)
-			          Meldung = Feld(d, "msgbox_text")
-			          d.Close()
-		          End Sub)
-		Assert.Contains("Das ist keine Stern-Datei", Meldung)
-		Assert.Equal(Vorher, Zustand())
+		' A foreign file, then a star file that ends early.
+		For Each Inhalt As String() In {({"Einkaufsliste", "2"}), ({"""Stern-Datei""", "0", "19"})}
+			IO.File.WriteAllLines(Name, Inhalt)
+			Dim Meldung As String = Nothing
+			MitDialog(AddressOf f.cmdDatenLesen.PerformClick, Datei(f.CommonDialogDateiOpen, Name),
+			          Sub(d)
+				          Meldung = Feld(d, "msgbox_text")
+				          d.Close()
+			          End Sub)
+			Assert.Contains("Das ist keine Stern-Datei", Meldung)
+			Assert.Equal(Vorher, Zustand())
+		Next
+		' The read closed the file, so it can be saved under its name.
+		IO.File.Delete(Name)
+		Speichern(Name)
+		Assert.Equal(45, IO.File.ReadAllLines(Name).Length)
 	End Sub
 
 	<Fact>
