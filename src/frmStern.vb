@@ -662,7 +662,10 @@ Friend Class frmStern
 		' Restores the full scale, which picStern_MouseMove uses for hit tests.
 		bk = PixelpCm * BildFaktor
 		
-		
+		wnd.Dispose()
+		br.Dispose()
+		pen.Dispose()
+		fo.Dispose()
 	End Sub
 	Public Sub WerteInit() ' Sterndaten und Potion initialisieren
 		
@@ -818,7 +821,9 @@ Friend Class frmStern
 			lblDateiName.Text = PfadUndDateiNameBild
 			PfadDateinameBildTrennen()
 		End If
-		
+		g.Dispose()
+		bild.Dispose()
+		pen.Dispose()
 	End Sub
 	''' <summary>
 	''' Sets the bitmap size and centre. For one star or stacked stars this is the box around the
@@ -929,6 +934,9 @@ Friend Class frmStern
 		wnd.DrawLine(pen, xKf1, yKf1, xKf2, yKf2)
 		wnd.DrawLine(pen, xKf2, yKf2, xKf3, yKf3)
 		wnd.DrawLine(pen, xKf3, yKf3, xKfEnde, yKfMitte)
+		wnd.Dispose()
+		br.Dispose()
+		pen.Dispose()
 	End Sub
 	''' <summary>
 	''' For each edge from corner d to d + 1, three bend points lie at 1/4, 1/2 and 3/4 of the edge.
