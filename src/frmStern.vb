@@ -1652,7 +1652,8 @@ Friend Class frmStern
 				Blatt = 1
 			End If
 		End If
-		
+		Fo.Dispose()
+		Stift.Dispose()
 	End Sub
 	
 	Private Sub cmdDruckenVorschau_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDruckenVorschau.Click
