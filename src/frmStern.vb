@@ -1072,7 +1072,6 @@ Friend Class frmStern
 		
 			If Titel <> tmp Then
 				Antwort = MsgBox(" Das ist keine Stern-Datei (*.stn) !! ", MsgBoxStyle.OkOnly & 48, "Falsche Datei !!")
-				FileClose(f)
 				Exit Sub
 			End If
 		
