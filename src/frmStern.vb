@@ -46,13 +46,6 @@ Friend Class frmStern
 	Private xmDr As Single
 	Private ymDr As Single
 	
-	' -  Zentrum des zweiten Sternes in mm  (x, y)
-	Private xdm As Single
-	Private ydm As Single
-	
-	Private fblinie As Integer
-	Private fb As Integer
-	
 	
 	' Drucken - Daten
 	Private bkDr As Single
@@ -444,7 +437,6 @@ Friend Class frmStern
 		' MouseButtons.Left is &H100000, so Button is 1 for the left button, 2 for the right and 0
 		' for none.
 		Dim Button As Short = eventArgs.Button \ &H100000
-		Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
 		Dim x As Single
 		Dim y As Single
 		Dim Tol As Single
@@ -542,7 +534,6 @@ Friend Class frmStern
 		Dim p1 As Short
 		Dim i As Integer
 		Dim wnd As System.Drawing.Graphics = picStern.CreateGraphics
-		Dim br As New System.Drawing.SolidBrush(System.Drawing.Color.Black)
 		Dim pen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
 		Dim fo As New System.Drawing.Font("couriern new", 9)
 		Dim breiteEcke As Single = 0.2
@@ -663,7 +654,6 @@ Friend Class frmStern
 		bk = PixelpCm * BildFaktor
 		
 		wnd.Dispose()
-		br.Dispose()
 		pen.Dispose()
 		fo.Dispose()
 	End Sub
@@ -1061,7 +1051,6 @@ Friend Class frmStern
 		
 		
 		Dim tmp As String
-		Dim Antwort As String
 		tmp = ""
 		
 		f = CShort(FreeFile)
@@ -1071,7 +1060,7 @@ Friend Class frmStern
 			Input(f, tmp)
 		
 			If Titel <> tmp Then
-				Antwort = MsgBox(" Das ist keine Stern-Datei (*.stn) !! ", MsgBoxStyle.OkOnly & 48, "Falsche Datei !!")
+				MsgBox(" Das ist keine Stern-Datei (*.stn) !! ", MsgBoxStyle.OkOnly & 48, "Falsche Datei !!")
 				Exit Sub
 			End If
 		
@@ -1165,7 +1154,7 @@ Friend Class frmStern
 		Catch
 			' A file that ends early or holds a value outside a bar's range is no star file either;
 			' what was read until then stays.
-			Antwort = MsgBox(" Das ist keine Stern-Datei (*.stn) !! ", MsgBoxStyle.OkOnly & 48, "Falsche Datei !!")
+			MsgBox(" Das ist keine Stern-Datei (*.stn) !! ", MsgBoxStyle.OkOnly & 48, "Falsche Datei !!")
 			Exit Sub
 		Finally
 			FileClose(f)
@@ -1674,12 +1663,10 @@ Friend Class frmStern
 	''' </summary>
 	Private Sub PfadDateinameTrennen()
 		Dim a As Integer
-		Dim Pf As String
-		Pf = PfadUndDateiName
-		a = Pf.LastIndexOf("\")
+		a = PfadUndDateiName.LastIndexOf("\")
 		If a >= 0 Then
-			Pfad = Pf.Substring(0, a + 1)
-			DateiName = Pf.Substring(a + 1, Len(Pf) - a - 1)
+			Pfad = PfadUndDateiName.Substring(0, a + 1)
+			DateiName = PfadUndDateiName.Substring(a + 1, Len(PfadUndDateiName) - a - 1)
 		End If
 	End Sub
 	''' <summary>
@@ -1687,18 +1674,15 @@ Friend Class frmStern
 	''' </summary>
 	Private Sub PfadDateinameBildTrennen()
 		Dim a As Integer
-		Dim Pf As String
-		Pf = PfadUndDateiNameBild
-		a = Pf.LastIndexOf("\")
+		a = PfadUndDateiNameBild.LastIndexOf("\")
 		If a >= 0 Then
-			Pfad = Pf.Substring(0, a + 1)
-			DateiNameBild = Pf.Substring(a + 1, Len(Pf) - a - 1)
+			Pfad = PfadUndDateiNameBild.Substring(0, a + 1)
+			DateiNameBild = PfadUndDateiNameBild.Substring(a + 1, Len(PfadUndDateiNameBild) - a - 1)
 		End If
 	End Sub
 	
 	Private Sub picStern_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picStern.MouseMove
 		Dim Button As Short = e.Button \ &H100000
-		Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
 		Dim x As Single
 		Dim y As Single
 		Dim erlaubt As Boolean
