@@ -669,23 +669,23 @@ Friend Class frmStern
 		adVRH = 1 / 2
 		
 		' Abstand der Seiten
-		LRand = CSng((adVRH * bk))
-		RRand = CSng((picStern.Width - adVRH * bk))
+		LRand = adVRH * bk
+		RRand = picStern.Width - adVRH * bk
 		' Abstand oben und unten
-		ORand = CSng((adVRH * bk))
-		URand = CSng((picStern.Height - adVRH * bk))
+		ORand = adVRH * bk
+		URand = picStern.Height - adVRH * bk
 		'--------------------------- Druckdaten ----------------------------
 		' Abstand zum Zentrum
-		xmDr = CSng(A4Breite / 2 * 10)
-		ymDr = CSng(A4Höhe / 2 * 10)
+		xmDr = A4Breite / 2 * 10
+		ymDr = A4Höhe / 2 * 10
 		
 		p = 1
 		' Resets every corner to the outer or inner radius, including dragged ones; p + 1 reaches
 		' at most 100.
 		Do 
 			
-			rs(p) = CSng(ad / 2)
-			rs(p + 1) = CSng(id / 2)
+			rs(p) = ad / 2
+			rs(p + 1) = id / 2
 			
 			p = p + 2
 		Loop While p <= 99
@@ -706,8 +706,8 @@ Friend Class frmStern
 		p = 1
 		
 		Do 
-			rs(p) = CSng(rs(p) * adNeu / ad)
-			rs(p + 1) = CSng(rs(p + 1) * idNeu / id)
+			rs(p) = rs(p) * adNeu / ad
+			rs(p + 1) = rs(p + 1) * idNeu / id
 			
 			p = p + 2
 			
@@ -734,7 +734,7 @@ Friend Class frmStern
 		g.Clear(System.Drawing.Color.White)
 		
 		Dim PixelpCmSp As Single
-		PixelpCmSp = CSng(picStern.Height / BildHöhe)
+		PixelpCmSp = picStern.Height / BildHöhe
 		PixelpCm = PixelpCmSp
 		Dim AufeinanderVRH As Single
 		AufeinanderVRH = 1 / 6
@@ -753,8 +753,8 @@ Friend Class frmStern
 				If AnzahlSterne > 1 Then
 					
 					' Einstellen für  zweiten Stern + 1 und+2 usw.
-					xmSp = CSng(PosXmm(i) * PixelpCm / 10)
-					ymSp = CSng(PosYmm(i) * PixelpCm / 10)
+					xmSp = PosXmm(i) * PixelpCm / 10
+					ymSp = PosYmm(i) * PixelpCm / 10
 				End If
 				
 			End If
@@ -883,19 +883,19 @@ Friend Class frmStern
 		
 		LinienLänge = picKurvenForm.Width - 5
 		
-		xKf1 = CSng(LinienLänge / 4)
-		xKf2 = CSng(LinienLänge / 2)
-		xKf3 = CSng(LinienLänge / 4 * 3)
+		xKf1 = LinienLänge / 4
+		xKf2 = LinienLänge / 2
+		xKf3 = LinienLänge / 4 * 3
 		
 		xKfAnfang = 5
 		xKfEnde = picKurvenForm.Width - 10
 		
-		yKfMin = CSng((10))
+		yKfMin = 10
 		yKfMax = picKurvenForm.Height - 10
 		
-		AbwKf(1) = CSng((yKf1 - yKfMitte) / (PixelpCm * BildFaktor))
-		AbwKf(2) = CSng((yKf2 - yKfMitte) / (PixelpCm * BildFaktor))
-		AbwKf(3) = CSng((yKf3 - yKfMitte) / (PixelpCm * BildFaktor))
+		AbwKf(1) = (yKf1 - yKfMitte) / (PixelpCm * BildFaktor)
+		AbwKf(2) = (yKf2 - yKfMitte) / (PixelpCm * BildFaktor)
+		AbwKf(3) = (yKf3 - yKfMitte) / (PixelpCm * BildFaktor)
 		
 		KurvenWerteAnzeige()
 		
@@ -945,15 +945,15 @@ Friend Class frmStern
 		Dim StrahlPunkt As Single
 		
 		For d = 1 To pMax
-			XD = CSng(xs(d + 1) - xs(d))
-			YD = CSng(ys(d + 1) - ys(d))
+			XD = xs(d + 1) - xs(d)
+			YD = ys(d + 1) - ys(d)
 			
 			' An edge of length 0 makes xFakt and yFakt NaN.
 			StrahlPunkt = CSng(System.Math.Sqrt(System.Math.Pow(XD, 2) + System.Math.Pow(YD, 2)))
 			
-			xFakt = CSng(XD / StrahlPunkt)
+			xFakt = XD / StrahlPunkt
 			
-			yFakt = CSng(YD / StrahlPunkt)
+			yFakt = YD / StrahlPunkt
 			
 			
 			' wenden
@@ -964,34 +964,34 @@ Friend Class frmStern
 				' quarter edge from the inner corner, as Kp1 sits on the "Stern innen" side of the
 				' editor. Because the edge direction also flips, neighbouring edges bend as mirror
 				' images about the ray through their shared corner.
-				ax(3) = CSng(XD / 4)
-				by(3) = CSng(YD / 4)
-				ax(2) = CSng(XD / 2)
-				by(2) = CSng(YD / 2)
-				ax(1) = CSng(ax(3) + ax(2))
-				by(1) = CSng(by(3) + by(2))
+				ax(3) = XD / 4
+				by(3) = YD / 4
+				ax(2) = XD / 2
+				by(2) = YD / 2
+				ax(1) = ax(3) + ax(2)
+				by(1) = by(3) + by(2)
 				For i = 1 To 3
 					
-					xKorr = CSng(AbwKf(i) * yFakt)
-					yKorr = CSng(AbwKf(i) * xFakt)
+					xKorr = AbwKf(i) * yFakt
+					yKorr = AbwKf(i) * xFakt
 					
 					' Stored at index 4 - i so that indices 1 to 3 stay in drawing order from
 					' corner d.
-					xKfDat(d, 4 - i) = CSng(xs(d) + ax(i) - xKorr)
-					yKfDat(d, 4 - i) = CSng(ys(d) + by(i) + yKorr)
+					xKfDat(d, 4 - i) = xs(d) + ax(i) - xKorr
+					yKfDat(d, 4 - i) = ys(d) + by(i) + yKorr
 				Next 
 			Else
-				ax(1) = CSng(XD / 4)
-				by(1) = CSng(YD / 4)
-				ax(2) = CSng(XD / 2)
-				by(2) = CSng(YD / 2)
-				ax(3) = CSng(ax(1) + ax(2))
-				by(3) = CSng(by(1) + by(2))
+				ax(1) = XD / 4
+				by(1) = YD / 4
+				ax(2) = XD / 2
+				by(2) = YD / 2
+				ax(3) = ax(1) + ax(2)
+				by(3) = by(1) + by(2)
 				For i = 1 To 3
-					xKorr = CSng(AbwKf(i) * yFakt)
-					yKorr = CSng(AbwKf(i) * xFakt)
-					xKfDat(d, i) = CSng(xs(d) + ax(i) - xKorr)
-					yKfDat(d, i) = CSng(ys(d) + by(i) + yKorr)
+					xKorr = AbwKf(i) * yFakt
+					yKorr = AbwKf(i) * xFakt
+					xKfDat(d, i) = xs(d) + ax(i) - xKorr
+					yKfDat(d, i) = ys(d) + by(i) + yKorr
 				Next 
 			End If
 		Next 
@@ -1175,15 +1175,15 @@ Friend Class frmStern
 		If VertauschenAusInenBoolean Then
 			
 			For k = i To 99 Step 2
-				rs(k) = CSng(adNeu / 2)
-				rs(k + 1) = CSng(idNeu / 2)
+				rs(k) = adNeu / 2
+				rs(k + 1) = idNeu / 2
 			Next 
 			
 		Else
 			
 			For k = i To 99 Step 2
-				rs(k) = CSng(idNeu / 2)
-				rs(k + 1) = CSng(adNeu / 2)
+				rs(k) = idNeu / 2
+				rs(k + 1) = adNeu / 2
 			Next 
 			
 		End If
