@@ -1060,7 +1060,7 @@ Friend Class frmStern
 			Input(f, tmp)
 		
 			If Titel <> tmp Then
-				MsgBox(" Das ist keine Stern-Datei (*.stn) !! ", MsgBoxStyle.OkOnly & 48, "Falsche Datei !!")
+				MsgBox(" Das ist keine Stern-Datei (*.stn) !! ", MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, "Falsche Datei !!")
 				Exit Sub
 			End If
 		
@@ -1154,7 +1154,7 @@ Friend Class frmStern
 		Catch
 			' A file that ends early or holds a value outside a bar's range is no star file either;
 			' what was read until then stays.
-			MsgBox(" Das ist keine Stern-Datei (*.stn) !! ", MsgBoxStyle.OkOnly & 48, "Falsche Datei !!")
+			MsgBox(" Das ist keine Stern-Datei (*.stn) !! ", MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, "Falsche Datei !!")
 			Exit Sub
 		Finally
 			FileClose(f)
