@@ -1239,7 +1239,7 @@ Friend Class frmStern
 		
 	End Sub
 	
-	Private Sub chkDatenBeschriftung_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkDatenBeschriftungAus.CheckedChanged
+	Private Sub chkDatenBeschriftungAus_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkDatenBeschriftungAus.CheckedChanged
 		SternBerechnung()
 		If KurveEin Then KurvenBerechnung()
 		Zeichnen()
@@ -1317,7 +1317,7 @@ Friend Class frmStern
 		FileClose(f)
 		
 	End Sub
-	Private Sub hsbAnzahl_Change(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles hsbAnzahl.Scroll
+	Private Sub hsbAnzahl_Scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles hsbAnzahl.Scroll
 		
 		sp = CShort(hsbAnzahl.Value)
 		lblAnzahl.Text = CStr(sp)
@@ -1326,7 +1326,7 @@ Friend Class frmStern
 		Zeichnen()
 		
 	End Sub
-	Private Sub hsbAussen_Change(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles hsbAussen.Scroll
+	Private Sub hsbAussen_Scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles hsbAussen.Scroll
 		
 		adNeu = hsbAussen.Value / MassSchrittFaktor
 		lblAussen.Text = FormatNumber(adNeu, 1)
@@ -1337,7 +1337,7 @@ Friend Class frmStern
 		Zeichnen()
 		
 	End Sub
-	Private Sub hsbInnen_Change(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles hsbInnen.Scroll
+	Private Sub hsbInnen_Scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles hsbInnen.Scroll
 		
 		idNeu = hsbInnen.Value / MassSchrittFaktor
 		lblInnen.Text = FormatNumber(idNeu, 1)
@@ -1347,7 +1347,7 @@ Friend Class frmStern
 		Zeichnen()
 		
 	End Sub
-	Private Sub vsbYFaktor_Change(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles vsbYFaktor.Scroll
+	Private Sub vsbYFaktor_Scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles vsbYFaktor.Scroll
 		
 		' The vertical bar grows downward, so its value is inverted. Value 20 gives 1.0 (100 %),
 		' Value 15 gives 1.5, Value 30 gives 0 and the star becomes flat.
