@@ -441,7 +441,7 @@ Friend Class frmStern
 		Dim y As Single
 		Dim Tol As Single
 		Dim erlaubt As Boolean
-		Dim strTemp As Short
+		Dim AufGriff As Boolean
 		
 		x = eventArgs.X
 		y = eventArgs.Y
@@ -449,11 +449,11 @@ Friend Class frmStern
 		Tol = 15
 		
 		If Button = 0 Then
-			strTemp = 0
-			If Math.Abs(x - xKf1) < Tol And Math.Abs(y - yKf1) < Tol Then strTemp = 1
-			If Math.Abs(x - xKf2) < Tol And Math.Abs(y - yKf2) < Tol Then strTemp = 1
-			If Math.Abs(x - xKf3) < Tol And Math.Abs(y - yKf3) < Tol Then strTemp = 1
-			If strTemp > 0 Then
+			AufGriff = False
+			If Math.Abs(x - xKf1) < Tol And Math.Abs(y - yKf1) < Tol Then AufGriff = True
+			If Math.Abs(x - xKf2) < Tol And Math.Abs(y - yKf2) < Tol Then AufGriff = True
+			If Math.Abs(x - xKf3) < Tol And Math.Abs(y - yKf3) < Tol Then AufGriff = True
+			If AufGriff Then
 				picKurvenForm.Cursor = System.Windows.Forms.Cursors.Hand
 			Else
 				
@@ -536,7 +536,7 @@ Friend Class frmStern
 		Dim wnd As System.Drawing.Graphics = picStern.CreateGraphics
 		Dim pen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
 		Dim fo As New System.Drawing.Font("couriern new", 9)
-		Dim breiteEcke As Single = 0.2
+		Dim PunktBreite As Single = 0.2
 		Dim h As Single = 2
 		wnd.Clear(picStern.BackColor)
 		PositionenBerechnen()
@@ -566,10 +566,10 @@ Friend Class frmStern
 				' no dragged corner. Kp values are rounded to 0.1 cm, so a bend under 0.05 cm
 				' counts as none. xs and ys are in cm.
 				If Kp1 = 0 And Kp2 = 0 And Kp3 = 0 And Rückstellen = 0 Then
-					Dim StrahlSpitzen As Single
-					StrahlSpitzen = CSng(System.Math.Sqrt((xs(2) - xs(1)) * (xs(2) - xs(1)) + (ys(2) - ys(1)) * (ys(2) - ys(1))))
+					Dim SpitzeSeite As Single
+					SpitzeSeite = CSng(System.Math.Sqrt((xs(2) - xs(1)) * (xs(2) - xs(1)) + (ys(2) - ys(1)) * (ys(2) - ys(1))))
 					h = h + 12
-					wnd.DrawString("Spitze Seite = " & Format(Math.Abs(StrahlSpitzen), "0.00") & " cm", fo, System.Drawing.Brushes.Black, 3, h)
+					wnd.DrawString("Spitze Seite = " & Format(Math.Abs(SpitzeSeite), "0.00") & " cm", fo, System.Drawing.Brushes.Black, 3, h)
 				End If
 			End If
 		End If
@@ -626,7 +626,7 @@ Friend Class frmStern
 				
 				If chkPunktMitteAus.Checked = False Then
 					
-					wnd.DrawEllipse(pen, xm - bk * breiteEcke / 2, ym - bk * breiteEcke / 2, bk * breiteEcke, bk * breiteEcke)
+					wnd.DrawEllipse(pen, xm - bk * PunktBreite / 2, ym - bk * PunktBreite / 2, bk * PunktBreite, bk * PunktBreite)
 				End If
 			End If
 			
@@ -942,18 +942,18 @@ Friend Class frmStern
 		Dim XD As Single
 		Dim YD As Single
 		
-		Dim StrahlPunkt As Single
+		Dim KantenLänge As Single
 		
 		For d = 1 To pMax
 			XD = xs(d + 1) - xs(d)
 			YD = ys(d + 1) - ys(d)
 			
 			' An edge of length 0 makes xFakt and yFakt NaN.
-			StrahlPunkt = CSng(System.Math.Sqrt(System.Math.Pow(XD, 2) + System.Math.Pow(YD, 2)))
+			KantenLänge = CSng(System.Math.Sqrt(System.Math.Pow(XD, 2) + System.Math.Pow(YD, 2)))
 			
-			xFakt = XD / StrahlPunkt
+			xFakt = XD / KantenLänge
 			
-			yFakt = YD / StrahlPunkt
+			yFakt = YD / KantenLänge
 			
 			
 			' wenden
@@ -1044,22 +1044,22 @@ Friend Class frmStern
 	''' </summary>
 	Public Sub DateiLesen()
 		Dim i As Short
-		Dim j As Single
+		Dim LeererPlatz As Single
 		Dim k As Short
 		
 		Dim f As Short
 		
 		
-		Dim tmp As String
-		tmp = ""
+		Dim DateiTitel As String
+		DateiTitel = ""
 		
 		f = CShort(FreeFile)
 		FileOpen(f, PfadUndDateiName, OpenMode.Input)
 		Try
 		
-			Input(f, tmp)
+			Input(f, DateiTitel)
 		
-			If Titel <> tmp Then
+			If Titel <> DateiTitel Then
 				MsgBox(" Das ist keine Stern-Datei (*.stn) !! ", MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, "Falsche Datei !!")
 				Exit Sub
 			End If
@@ -1143,7 +1143,7 @@ Friend Class frmStern
 		
 			' --- leerer Platz ist gedacht für Blattabstand * 2 )
 			' -  später wird aber immer mit 0 gerechnet
-			Input(f, j)
+			Input(f, LeererPlatz)
 		
 			i = 1
 			' Reads the saved radii until end of file; afterwards i is one past the last one read.
@@ -1161,18 +1161,18 @@ Friend Class frmStern
 		End Try
 		
 		' --- Prüfung ob innen > aussen
-		Dim VertauschenAusInenBoolean As Boolean
+		Dim VertauschenAusInnen As Boolean
 		
 		
 		' The rest of rs continues the alternation from the last two values read, taking the
 		' larger one as the outer radius.
 		If rs(i - 1) > rs(i - 2) Then
-			VertauschenAusInenBoolean = False
+			VertauschenAusInnen = False
 		Else
-			VertauschenAusInenBoolean = True
+			VertauschenAusInnen = True
 		End If
 		
-		If VertauschenAusInenBoolean Then
+		If VertauschenAusInnen Then
 			
 			For k = i To 99 Step 2
 				rs(k) = adNeu / 2
@@ -1271,8 +1271,8 @@ Friend Class frmStern
 		
 		Dim j As Short
 		Dim f As Short
-		Dim y As Single
-		y = 0
+		Dim LeererPlatz As Single
+		LeererPlatz = 0
 		
 		f = CShort(FreeFile)
 		
@@ -1308,7 +1308,7 @@ Friend Class frmStern
 		WriteLine(f, Aufeinander)
 		
 		' - leerer Platz
-		WriteLine(f, y)
+		WriteLine(f, LeererPlatz)
 		
 		For j = 1 To pMax
 			WriteLine(f, rs(j))
@@ -1419,8 +1419,8 @@ Friend Class frmStern
 		Dim RandLinksBlatt2 As Single
 		Dim bkStart As Single
 		Dim VRH As Single
-		Dim BreiteEcke As Single = 0.2!
-		Dim r As Single = 0.5!
+		Dim BreiteDünn As Single = 0.2!
+		Dim BreiteDick As Single = 0.5!
 		Punkt = 1
 		RandLinks = 10
 		RandOben = 5
@@ -1450,8 +1450,8 @@ Friend Class frmStern
 				ymDr = PosYmm(i)
 				
 				' Line widths are in page millimetres: 0.2 mm for thin and 0.5 mm for thick.
-				If optStrichdickeDünn.Checked Then Stift.Width = BreiteEcke
-				If optStrichdickeDick.Checked Then Stift.Width = r
+				If optStrichdickeDünn.Checked Then Stift.Width = BreiteDünn
+				If optStrichdickeDick.Checked Then Stift.Width = BreiteDick
 				Stift.DashStyle = System.Drawing.Drawing2D.DashStyle.Solid
 				If Aufeinander = 1 Then
 					bkDr = bkStart * (7 - i) * VRH
@@ -1486,13 +1486,13 @@ Friend Class frmStern
 				
 				If chkRahmenKreis.Checked Then
 					Stift.DashStyle = System.Drawing.Drawing2D.DashStyle.Dash
-					Stift.Width = BreiteEcke
+					Stift.Width = BreiteDünn
 					e.Graphics.DrawEllipse(Stift, xmDr - bkDr * RahmenDurchmesser / 2, ymDr - bkDr * RahmenDurchmesser / 2, bkDr * RahmenDurchmesser, bkDr * RahmenDurchmesser)
 				End If
 				
 				If chkRahmenQuadrat.Checked Then
 					Stift.DashStyle = System.Drawing.Drawing2D.DashStyle.Dash
-					Stift.Width = BreiteEcke
+					Stift.Width = BreiteDünn
 					e.Graphics.DrawRectangle(Stift, xmDr - bkDr * RahmenDurchmesser / 2, ymDr - bkDr * RahmenDurchmesser / 2, bkDr * RahmenDurchmesser, bkDr * RahmenDurchmesser)
 					
 				End If
@@ -1525,8 +1525,8 @@ Friend Class frmStern
 				
 				' -----   für  Druckausgabe
 				
-				If optStrichdickeDünn.Checked Then Stift.Width = BreiteEcke
-				If optStrichdickeDick.Checked Then Stift.Width = r
+				If optStrichdickeDünn.Checked Then Stift.Width = BreiteDünn
+				If optStrichdickeDick.Checked Then Stift.Width = BreiteDick
 				Stift.DashStyle = System.Drawing.Drawing2D.DashStyle.Solid
 				xdmDr = A4Breite * 10 - RandLinks
 				bkStart = 10 '  Drucker - Pixel
@@ -1556,7 +1556,7 @@ Friend Class frmStern
 				End If
 				
 				Stift.DashStyle = System.Drawing.Drawing2D.DashStyle.Dash
-				Stift.Width = BreiteEcke
+				Stift.Width = BreiteDünn
 				e.Graphics.DrawLine(Stift, xdmDr, 0, xdmDr, A4Höhe * 10)
 				If chkRahmenKreis.Checked Then
 					e.Graphics.DrawEllipse(Stift, xdmDr - bkDr * RahmenDurchmesser / 2, ymDr - bkDr * RahmenDurchmesser / 2, bkDr * RahmenDurchmesser, bkDr * RahmenDurchmesser)
@@ -1593,8 +1593,8 @@ Friend Class frmStern
 				End If
 				
 				
-				If optStrichdickeDünn.Checked Then Stift.Width = BreiteEcke
-				If optStrichdickeDick.Checked Then Stift.Width = r
+				If optStrichdickeDünn.Checked Then Stift.Width = BreiteDünn
+				If optStrichdickeDick.Checked Then Stift.Width = BreiteDick
 				
 				Stift.DashStyle = System.Drawing.Drawing2D.DashStyle.Solid
 				xdmDr = RandLinks
@@ -1627,7 +1627,7 @@ Friend Class frmStern
 				End If
 				
 				Stift.DashStyle = System.Drawing.Drawing2D.DashStyle.Dash
-				Stift.Width = BreiteEcke
+				Stift.Width = BreiteDünn
 				e.Graphics.DrawLine(Stift, xdmDr, 0, xdmDr, A4Höhe * 10)
 				If chkRahmenKreis.Checked Then
 					e.Graphics.DrawEllipse(Stift, xdmDr - bkDr * RahmenDurchmesser / 2, ymDr - bkDr * RahmenDurchmesser / 2, bkDr * RahmenDurchmesser, bkDr * RahmenDurchmesser)
@@ -1885,7 +1885,7 @@ Friend Class frmStern
 	Public Sub PositionenBerechnen()
 		
 		Dim i As Integer
-		Dim bildFaktor2 As Single
+		Dim PixelProMm As Single
 		Dim StartX As Integer
 		Dim AbstandX As Integer
 		Dim StartY As Integer
@@ -1896,7 +1896,7 @@ Friend Class frmStern
 		Array.Clear(PosYmm, 0, PosYmm.Length)
 		
 		' Berechnung Positionen
-		If A4Höhe > 0 Then bildFaktor2 = picStern.ClientRectangle.Height / (A4Höhe * 10)
+		If A4Höhe > 0 Then PixelProMm = picStern.ClientRectangle.Height / (A4Höhe * 10)
 		
 		If Aufeinander = 0 Then
 			Select Case AnzahlSterne
@@ -1955,11 +1955,11 @@ Friend Class frmStern
 			Next i
 		End If
 		
-		' bildFaktor2 is pixels per mm. Example: with a client height of 486 px, 486 / 297 ≈ 1.64,
+		' Example: with a client height of 486 px, 486 / 297 ≈ 1.64,
 		' so the single centre at (105, 148.5) mm lands near (172, 243) px.
 		For i = 1 To 7
-			PosXpixel(i) = CInt(PosXmm(i) * bildFaktor2)
-			PosYpixel(i) = CInt(PosYmm(i) * bildFaktor2)
+			PosXpixel(i) = CInt(PosXmm(i) * PixelProMm)
+			PosYpixel(i) = CInt(PosYmm(i) * PixelProMm)
 		Next i
 		
 	End Sub
