@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 11 to 16: star data saved and read, picture, preview, print and quit, with their rules.
+''' Star data saved and read, picture, preview, print and quit, with their rules.
 ''' </summary>
 Public Class DateiTests
 	Inherits SternTest

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The rules that jobs 2 to 10 rest on.
+''' The rules that shaping, dragging, bending, laying out and splitting the star rest on.
 ''' </summary>
 Public Class RegelTests
 	Inherits SternTest

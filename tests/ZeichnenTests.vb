@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 2 to 10: the star shaped, stretched, dragged, bent, drawn, framed, repeated and split.
+''' The star shaped, stretched, dragged, bent, drawn, framed, repeated and split.
 ''' </summary>
 Public Class ZeichnenTests
 	Inherits SternTest
