@@ -535,7 +535,7 @@ Friend Class frmStern
 		Dim i As Integer
 		Dim wnd As System.Drawing.Graphics = picStern.CreateGraphics
 		Dim pen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
-		Dim fo As New System.Drawing.Font("couriern new", 9)
+		Dim fo As New System.Drawing.Font("courier new", 9)
 		Dim PunktBreite As Single = 0.2
 		Dim h As Single = 2
 		wnd.Clear(picStern.BackColor)
