@@ -42,7 +42,7 @@ Friend Class frmStern
 	Private pi As Single   ' radiant für  pi
 	
 	
-	' -  Zentrum des Sternes in Doxel (x, y)  zum Drucken
+	' -  Zentrum des Sternes in mm (x, y)  zum Drucken
 	Private xmDr As Single
 	Private ymDr As Single
 	
@@ -147,11 +147,11 @@ Friend Class frmStern
 	Private ax(4) As Single
 	Private by(4) As Single
 	
-	'  2. Stern
+	'  Bild speichern
 	Private xmSp As Single
 	Private ymSp As Single
-	Private SpBreite As Single ' mm
-	Private SpHöhe As Single ' mm
+	Private SpBreite As Single ' Pixel
+	Private SpHöhe As Single ' Pixel
 	
 	' mehrere Sterne
 	Private AnzahlSterne As Integer
@@ -657,7 +657,7 @@ Friend Class frmStern
 		pen.Dispose()
 		fo.Dispose()
 	End Sub
-	Public Sub WerteInit() ' Sterndaten und Potion initialisieren
+	Public Sub WerteInit() ' Sterndaten und Position initialisieren
 		
 		' Only WerteInit sets pi, so it must run before SternBerechnung.
 		pi = 3.14159!
@@ -1529,7 +1529,7 @@ Friend Class frmStern
 				If optStrichdickeDick.Checked Then Stift.Width = BreiteDick
 				Stift.DashStyle = System.Drawing.Drawing2D.DashStyle.Solid
 				xdmDr = A4Breite * 10 - RandLinks
-				bkStart = 10 '  Drucker - Pixel
+				bkStart = 10 ' mm pro cm
 				bkDr = bkStart
 				If Not KurveEin Then
 					For p1 = PKt + 1 To pMax
